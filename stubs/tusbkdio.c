@@ -36,6 +36,28 @@ static short check(short id, int port, unsigned char pins[2])
     return ret;
 }
 
+/* Stores value as the port's direction or output byte. */
+static short set(short id, unsigned char port, unsigned char table[16][2], unsigned char value)
+{
+    unsigned char pins[2];
+    short ret = check(id, port, pins);
+    if (ret == 0)
+        table[id][port] = value;
+    return ret;
+}
+
+/* Gives both ports' directions or output bytes. */
+static short get(short id, unsigned char table[16][2], unsigned char *data1, unsigned char *data2)
+{
+    unsigned char pins[2];
+    short ret = check(id, 0, pins);
+    if (ret == 0) {
+        *data1 = table[id][0];
+        *data2 = table[id][1];
+    }
+    return ret;
+}
+
 void TUSBK16DIO_Load(void) { loaded = 1; }
 void TUSBK16DIO_Unload(void) { loaded = 0; }
 
@@ -47,42 +69,22 @@ short TUSBK16DIO_Chk(short id)
 
 short TUSBK16DIO_Dir(short id, unsigned char port, unsigned char direction)
 {
-    unsigned char pins[2];
-    short ret = check(id, port, pins);
-    if (ret == 0)
-        dir[id][port] = direction;
-    return ret;
+    return set(id, port, dir, direction);
 }
 
 short TUSBK16DIO_PortWrite(short id, unsigned char port, unsigned char data)
 {
-    unsigned char pins[2];
-    short ret = check(id, port, pins);
-    if (ret == 0)
-        out[id][port] = data;
-    return ret;
+    return set(id, port, out, data);
 }
 
 short TUSBK16DIO_DirRead(short id, unsigned char *dir1, unsigned char *dir2)
 {
-    unsigned char pins[2];
-    short ret = check(id, 0, pins);
-    if (ret == 0) {
-        *dir1 = dir[id][0];
-        *dir2 = dir[id][1];
-    }
-    return ret;
+    return get(id, dir, dir1, dir2);
 }
 
 short TUSBK16DIO_OutputRead(short id, unsigned char *data1, unsigned char *data2)
 {
-    unsigned char pins[2];
-    short ret = check(id, 0, pins);
-    if (ret == 0) {
-        *data1 = out[id][0];
-        *data2 = out[id][1];
-    }
-    return ret;
+    return get(id, out, data1, data2);
 }
 
 short TUSBK16DIO_Read(short id, unsigned char *data1, unsigned char *data2)
