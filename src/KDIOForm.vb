@@ -96,6 +96,10 @@ Public Class KDIOForm
 		Dim P1 As Byte
 		Dim P2 As Byte
 		Ret = TUSBK16DIO_Read(DevId, P1, P2)
+		' A failed read leaves the last levels shown rather than painting them all Low.
+		If Ret <> 0 Then
+			Exit Sub
+		End If
 		Dim BitCnt As Short
 		Dim i As Short
 		BitCnt = 1
