@@ -46,6 +46,10 @@ Partial Public Class Form1
 
     'デバイスのオープン
     Private Sub OpenPanel(ByVal Id As Short)
+        ' Closing a panel's window disposes it, so a new one takes its place.
+        If IdDevForm(Id).IsDisposed Then
+            IdDevForm(Id) = New KDIOForm
+        End If
         IdDevForm(Id).Show()                 'フォームの表示
         IdDevForm(Id).SetId(Id)              'デバイスを開く
         DevStatus(Id) = True                 'デバイスのステータス更新
