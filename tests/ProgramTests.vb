@@ -81,6 +81,11 @@ Public Class ProgramTests
         SetUnits("1 0 0", "3 0 0")
         StartProgram(2)
         Assert.Equal({"ID = 1  Panel", "ID = 3  Panel"}, Panels().Select(Function(p) p.Text))
+
+        ' A panel whose window the user closed opens again while its unit stays attached.
+        Panels()(0).Close()
+        Assert.True(PumpUntil(Function() Panels().Length = 1))
+        Assert.True(PumpUntil(Function() Panels().Length = 2))
     End Sub
 
     <Fact>
@@ -136,6 +141,11 @@ Public Class ProgramTests
         Ctl(panel, "P1IOSEL2").PerformClick()
         Ctl(panel, "P1OUT3").CheckState = CheckState.Checked
         Assert.True(PumpUntil(Function() Levels(panel, "P1") = "Low Low Low High Low Low Low Low"))
+
+        ' A read that fails, here because the unit went away, leaves the last levels shown.
+        SetUnits()
+        GetType(KDIOForm).GetMethod("IoCheck", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(panel, Nothing)
+        Assert.Equal("Low Low Low Low Low High Low High", Levels(panel, "P2"))
     End Sub
 
     <Fact>
