@@ -30,7 +30,7 @@ Module TUSBKDIO
     Declare Sub TUSBK16DIO_Unload Lib "TUSBKDIO.DLL" ()
 
     'Error Check
-    Function TUSBK02AD_ErrorDisp(ByVal ErrCode As Short)
+    Sub TUSBK02AD_ErrorDisp(ByVal ErrCode As Short)
         Dim ErrMsg As String
         ' Code 0 also reaches MsgBox, so passing a successful result still shows a box.
         Select Case ErrCode
@@ -49,6 +49,6 @@ Module TUSBKDIO
                 ErrMsg = ("不明なエラーです")
         End Select
         MsgBox(ErrMsg)
-    End Function
+    End Sub
 
 End Module
